@@ -1,0 +1,52 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ExitHeidegger As System.Windows.Forms.Button
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenSCENEBINToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FormLoaded As System.Windows.Forms.CheckBox
+    Friend WithEvents CloseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents CreateSCENEBINToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ReloadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AttackPropertiesGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents AttackPropUnused5 As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackPropUnused4 As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackPropUnused3 As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackPropNoReTarget As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackPropDefIgnore As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackPropReflect As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackPropMiss As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackPropIgnoreStatDef As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackPropBBeam As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackPropDrainMP As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackPropDrain As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackPropUnused2 As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackPropUnused1 As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackProp0002 As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackPropMP As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackPropCritical As System.Windows.Forms.CheckBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents AttackEffects As System.Windows.Forms.ComboBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents AttackEffectMod As System.Windows.Forms.TextBox
+    Friend WithEvents AttackMPCost As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents AttackRestore As System.Windows.Forms.ComboBox
+    Friend WithEvents AttackIDLabel As System.Windows.Forms.Label
+    Friend WithEvents AttackAttackPerc As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents AttackImpactAnim As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents AttackTargetAnim As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents AttackAnimID As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents AttackImpactSound As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+End Class

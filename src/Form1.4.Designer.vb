@@ -1,0 +1,51 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents AttackStatusDeath As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElementGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents AttackElemHidden As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElemShout As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElemPunch As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElemShoot As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElemHit As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElemCut As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElemHealth As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElemHoly As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElemWind As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElemWater As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElemGravity As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElemPoison As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElemEarth As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElemBolt As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElemIce As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackElemFire As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackList As System.Windows.Forms.ListBox
+    Friend WithEvents AttackTargetGroup As System.Windows.Forms.GroupBox
+    Friend WithEvents AttackTargetRandom As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackTargetAllRows As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackTargetRange As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackTargetOneRow As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackTargetToggle As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackTargetMultiple As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackTargetEnemies As System.Windows.Forms.CheckBox
+    Friend WithEvents AttackTargetEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents SceneName As System.Windows.Forms.ComboBox
+    Friend WithEvents AttackName As System.Windows.Forms.TextBox
+    Friend WithEvents Changed As System.Windows.Forms.CheckBox
+    Friend WithEvents EditAI As System.Windows.Forms.Button
+    Friend WithEvents AttackIndex As System.Windows.Forms.TextBox
+    Friend WithEvents Animation As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents ClearAll As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents Clear As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SetAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyAttackMenuStrip As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CopyAttack As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PasteAttack As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SyncAttacks As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SearchIndex As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SearchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ForEnemy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ForAttack As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ByNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

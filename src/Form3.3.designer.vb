@@ -1,0 +1,51 @@
+Partial Class Form3
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ComboBox88 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox89 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox90 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox91 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox92 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox93 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox94 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox95 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox96 As System.Windows.Forms.ComboBox
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Manipulate13 As System.Windows.Forms.ComboBox
+    Friend WithEvents Manipulate12 As System.Windows.Forms.ComboBox
+    Friend WithEvents Manipulate11 As System.Windows.Forms.ComboBox
+    Friend WithEvents Manipulate23 As System.Windows.Forms.ComboBox
+    Friend WithEvents Manipulate22 As System.Windows.Forms.ComboBox
+    Friend WithEvents Manipulate21 As System.Windows.Forms.ComboBox
+    Friend WithEvents Manipulate33 As System.Windows.Forms.ComboBox
+    Friend WithEvents Manipulate32 As System.Windows.Forms.ComboBox
+    Friend WithEvents Manipulate31 As System.Windows.Forms.ComboBox
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents FormationData As System.Windows.Forms.DataGridView
+    Friend WithEvents SCamera As System.Windows.Forms.DataGridView
+    Friend WithEvents FormationButton4 As System.Windows.Forms.RadioButton
+    Friend WithEvents FormationButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents FormationButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents FormationButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents NewScene As System.Windows.Forms.CheckBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Enemy0ID As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Enemy1ID As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Enemy2ID As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents AnimCam0F As System.Windows.Forms.TextBox
+    Friend WithEvents AnimCam0E As System.Windows.Forms.TextBox
+End Class
