@@ -1,11 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' One compressed scene record per scene number. It needs at least 256 slots, and unused slots
-    ''' stay Nothing.
-    ''' </summary>
-    Dim CompressedScenes()() As Byte
 
     ''' <summary>
     ''' Converts one game text byte into a readable character.

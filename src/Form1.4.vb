@@ -4,8 +4,6 @@ Imports System.IO.Compression
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim CompressedScenes()() As Byte
-    Public CharacterAI(,)() As Byte
     Private Function GZipData(ByRef source() As Byte, ByRef compressedsize As UInt32) As Byte()
         Dim sourceLen As UInt32 = source.Length
         Dim zipbuffer() As Byte, destinationlen As UInt32, erp As Integer, Headr() As Byte, CRC As ULong

@@ -256,6 +256,27 @@ Partial Public Class Form1
         Changed.Checked = True
     End Sub
 
+    ''' <summary>
+    ''' Writes one edited word of setup1data (kind 0), setup2data (kind 1) or formationdata (kind 2,
+    ''' index is the column) back into SceneFile, low byte first, where SceneName_SelectedIndexChanged
+    ''' reads it. A Battle Flags cell (column 6) holds words 6 and 7, so both are written.
+    ''' </summary>
+    Public Sub new_formations(ByVal kind As Byte, ByVal formation As Byte, ByVal index As Byte, ByVal row As Byte)
+        Dim Offset As Short, Value As UShort
+        Select Case kind
+            Case 0
+                Offset = 8 + (20 * formation) + (index * 2) : Value = setup1data(formation, index)
+            Case 1
+                Offset = 88 + (48 * formation) + (index * 2) : Value = setup2data(formation, index)
+            Case Else
+                Offset = 280 + (formation * 96) + (row * 16) + (index * 2) : Value = formationdata(formation, row, index)
+                If index = 6 Then new_formations(2, formation, 7, row)
+        End Select
+        SceneFile(Offset) = Value And 255
+        SceneFile(Offset + 1) = Value >> 8
+        Changed.Checked = True
+    End Sub
+
     Private Sub SearchName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
 
         Dim SearchString As String = InputBox("Enemy name or part of name:", "Search for Enemy")

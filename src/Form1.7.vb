@@ -2,7 +2,6 @@ Imports System.IO, System.Text
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private CompressedScenes()() As Byte
 
     Private Sub AttacksByIndexesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AttacksByIndexesToolStripMenuItem.Click
         Dim Sfile As New System.Windows.Forms.SaveFileDialog
