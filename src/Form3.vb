@@ -20,15 +20,14 @@ Partial Public Class Form3
     Dim AnimationChanged As Boolean
 
     ''' <summary>
-    ''' This array is declared with no bounds, so it is Nothing until it is assigned or ReDim'd.
-    ''' Reading its Length or an element before then throws NullReferenceException.
+    ''' The scene's 32 attack names, as Form1.GetAttackNames returns them. Entry 0 stays Nothing
+    ''' until RefreshTab first fills the list.
     ''' </summary>
-    Dim AllowedAttackList() As String
+    Dim AllowedAttackList(31) As String
     ''' <summary>
-    ''' Like AllowedAttackList, hexindecies is Nothing until it is assigned, so assign or test it
-    ''' before indexing.
+    ''' The 256 hex strings "00" to "FF" that populate_animindecies fills.
     ''' </summary>
-    Dim hexindecies() As String
+    Dim hexindecies(255) As String
 
     ''' <summary>
     ''' This container holds the components the designer registers for disposal. It starts as
