@@ -48,15 +48,15 @@ Public Class Form4
     End Function
 
     ''' <summary>
-    ''' Projects each enemy into the camera's view (looking from CameraPoint at CameraTarget, y up)
+    ''' Projects each enemy into the camera's left-handed view (from CameraPoint at CameraTarget, y up)
     ''' with a 60 degree field of view; enemies behind the camera are left out.
     ''' </summary>
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
         Text = "Preview - Battle Type " & battletype
         Dim Forward() As Single = Normal(New Single() {CameraTarget(0) - CameraPoint(0), CameraTarget(1) - CameraPoint(1), CameraTarget(2) - CameraPoint(2)})
-        Dim Right() As Single = Normal(Cross(Forward, New Single() {0, 1, 0}))
-        Dim Up() As Single = Cross(Right, Forward)
+        Dim Right() As Single = Normal(Cross(New Single() {0, 1, 0}, Forward))
+        Dim Up() As Single = Cross(Forward, Right)
         Dim Focal As Single = ClientSize.Height / 2 / Math.Tan(Math.PI / 6)
         For Row As Integer = 0 To 5
             If Enemies(Row, 0) = -200 Then Continue For
