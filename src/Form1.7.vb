@@ -50,6 +50,87 @@ Partial Public Class Form1
         Next
     End Sub
 
+    ''' <summary>
+    ''' Asks where to dump, as AttacksByIndexesToolStripMenuItem_Click does, and writes the lines that
+    ''' Lines makes of every loaded scene, unpacked. Nothing is written when the dialog is cancelled.
+    ''' </summary>
+    Private Sub DumpScenes(ByVal What As String, ByVal Lines As Func(Of Byte()(), IEnumerable(Of String)))
+        Dim Sfile As New System.Windows.Forms.SaveFileDialog
+        Sfile.Title = "Dump Location {" & What & "}"
+        Sfile.ShowDialog()
+        If Sfile.FileName = "" Then Exit Sub
+        Dim Scenes As New List(Of Byte())
+        For currvalue As Short = 0 To 255
+            If CompressedScenes(currvalue) Is Nothing Then Exit For
+            Scenes.Add(GUnZip(CompressedScenes(currvalue)))
+        Next
+        My.Computer.FileSystem.WriteAllText(Sfile.FileName, String.Concat(Lines(Scenes.ToArray()).Select(Function(Line) Line & ControlChars.CrLf)), False)
+    End Sub
+
+    ''' <summary>
+    ''' Count little-endian words of A from Offset, as tab-separated Lead0Hex text.
+    ''' </summary>
+    Private Function DumpWords(ByVal A() As Byte, ByVal Offset As Integer, ByVal Count As Integer) As String
+        Return String.Join(ControlChars.Tab, Enumerable.Range(0, Count).Select(Function(k) Lead0Hex(BitConverter.ToUInt16(A, Offset + 2 * k), 4)))
+    End Function
+
+    ''' <summary>
+    ''' Lines are scene, formation, then its 10 setup words.
+    ''' </summary>
+    Private Sub InitialSetupDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InitialSetupDataToolStripMenuItem.Click
+        DumpScenes("Initial Setup Data", Function(Scenes) From S In Enumerable.Range(0, Scenes.Length) From F In Enumerable.Range(0, 4) _
+                                                          Select Lead0Hex(S, 2) & ControlChars.Tab & F & ControlChars.Tab & DumpWords(Scenes(S), 8 + 20 * F, 10))
+    End Sub
+
+    ''' <summary>
+    ''' Lines are scene, formation, then its 24 camera words.
+    ''' </summary>
+    Private Sub CameraDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CameraDataToolStripMenuItem.Click
+        DumpScenes("Camera Data", Function(Scenes) From S In Enumerable.Range(0, Scenes.Length) From F In Enumerable.Range(0, 4) _
+                                                   Select Lead0Hex(S, 2) & ControlChars.Tab & F & ControlChars.Tab & DumpWords(Scenes(S), 88 + 48 * F, 24))
+    End Sub
+
+    ''' <summary>
+    ''' Lines are scene, formation, row, then the row's 8 words.
+    ''' </summary>
+    Private Sub FormationDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FormationDataToolStripMenuItem.Click
+        DumpScenes("Formation Data", Function(Scenes) From S In Enumerable.Range(0, Scenes.Length) From F In Enumerable.Range(0, 4) From R In Enumerable.Range(0, 6) _
+                                                      Select Lead0Hex(S, 2) & ControlChars.Tab & F & ControlChars.Tab & R & ControlChars.Tab & DumpWords(Scenes(S), 280 + 96 * F + 16 * R, 8))
+    End Sub
+
+    ''' <summary>
+    ''' One line per enemy id used in any scene, in order: "[id]" then its distinct names, as
+    ''' AttacksByIndexesToolStripMenuItem_Click lists attacks.
+    ''' </summary>
+    Private Sub EnemyNamesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnemyNamesToolStripMenuItem.Click
+        DumpScenes("Enemy Names", Function(Scenes) From A In Scenes From En In Enumerable.Range(0, 3) _
+                                                   Let Id = BitConverter.ToUInt16(A, 2 * En) Where Id <> 65535 _
+                                                   Group FF7Names(A, 664 + 184 * En) By Id Into Names = Group Order By Id _
+                                                   Select "[" & Lead0Hex(Id, 4) & "]" & ControlChars.Tab & String.Join(ControlChars.Tab, Names.Distinct()))
+    End Sub
+
+    ''' <summary>
+    ''' Lines are scene, enemy, slot, then the slot's animation byte, attack id and camera word, for
+    ''' each enemy whose id is not FFFF.
+    ''' </summary>
+    Private Sub AttackAnimationsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AttackAnimationsToolStripMenuItem.Click
+        DumpScenes("Attack Animations", Function(Scenes) From S In Enumerable.Range(0, Scenes.Length) From En In Enumerable.Range(0, 3) From K In Enumerable.Range(0, 16) _
+                                                         Where BitConverter.ToUInt16(Scenes(S), 2 * En) <> 65535 _
+                                                         Select Lead0Hex(S, 2) & ControlChars.Tab & En & ControlChars.Tab & K & ControlChars.Tab & Lead0Hex(Scenes(S)(720 + 184 * En + K), 2) & ControlChars.Tab & _
+                                                         DumpWords(Scenes(S), 736 + 184 * En + 2 * K, 1) & ControlChars.Tab & DumpWords(Scenes(S), 768 + 184 * En + 2 * K, 1))
+    End Sub
+
+    ''' <summary>
+    ''' Lines are scene, attack id, name, then the attack's 28 bytes, for each slot whose id is not
+    ''' FFFF.
+    ''' </summary>
+    Private Sub AttackDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AttackDataToolStripMenuItem.Click
+        DumpScenes("Attack Data", Function(Scenes) From S In Enumerable.Range(0, Scenes.Length) From K In Enumerable.Range(0, 32) _
+                                                   Where BitConverter.ToUInt16(Scenes(S), 2112 + 2 * K) <> 65535 _
+                                                   Select Lead0Hex(S, 2) & ControlChars.Tab & DumpWords(Scenes(S), 2112 + 2 * K, 1) & ControlChars.Tab & FF7Names(Scenes(S), 2176 + 32 * K) & ControlChars.Tab & _
+                                                   String.Join(ControlChars.Tab, Enumerable.Range(0, 28).Select(Function(B) Lead0Hex(Scenes(S)(1216 + 28 * K + B), 2))))
+    End Sub
+
     Private Sub CreateChangesPatchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreateChangesPatchToolStripMenuItem.Click
         Dim votes As MsgBoxResult
         votes = MsgBox("Create patch based on changes from previously loaded scene.bin?", MsgBoxStyle.YesNoCancel)

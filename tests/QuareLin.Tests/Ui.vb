@@ -122,8 +122,13 @@ Public Module Ui
         Raise(Box, "Validated")
     End Sub
 
+    ''' <summary>
+    ''' A field or a control (a WithEvents property) of a form, private ones too.
+    ''' </summary>
     Public Function Field(ByVal Target As Object, ByVal Name As String) As Object
-        Return Target.GetType().GetField(Name, Hidden).GetValue(Target)
+        Dim Found As FieldInfo = Target.GetType().GetField(Name, Hidden)
+        If Found IsNot Nothing Then Return Found.GetValue(Target)
+        Return Target.GetType().GetProperty(Name, Hidden).GetValue(Target)
     End Function
 
     Public Function CallPrivate(ByVal Target As Object, ByVal Name As String, ByVal ParamArray Args() As Object) As Object
