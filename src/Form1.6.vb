@@ -277,7 +277,7 @@ Partial Public Class Form1
         Changed.Checked = True
     End Sub
 
-    Private Sub SearchName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub SearchName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click, ForEnemy.Click
 
         Dim SearchString As String = InputBox("Enemy name or part of name:", "Search for Enemy")
         If SearchString = "" Then Exit Sub
@@ -336,6 +336,60 @@ Partial Public Class Form1
         Else
             SceneName.SelectedIndex = Convert.ToByte(OutString)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Looks through the 32 attack names of every scene, in SearchName_Click's way: each name that
+    ''' holds the answer (in any case) with the scenes it is in.
+    ''' </summary>
+    Private Sub ByNameToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ByNameToolStripMenuItem.Click
+        Dim SearchString As String = InputBox("Attack name or part of name:", "Search for Attack")
+        If SearchString = "" Then Exit Sub
+        Dim Scenes()() As Byte = UnpackedScenes()
+        Dim OutString As String = String.Join(ControlChars.CrLf, From S In Enumerable.Range(0, Scenes.Length) From K In Enumerable.Range(0, 32) _
+                                                                 Let Name = FF7Names(Scenes(S), 2176 + 32 * K) Where InStr(Name.ToUpper, SearchString.ToUpper) > 0 _
+                                                                 Group S By Name Into Found = Group Select Name & ": " & String.Join(", ", Found.Distinct()))
+        If OutString = "" Then MsgBox("Attack name containing """ & SearchString & """ not found") : Exit Sub
+        MsgBox("Attack name containing """ & SearchString & """ found in the following scene(s):" & ControlChars.CrLf _
+            & ControlChars.CrLf & OutString)
+    End Sub
+
+    Private Sub ByIndexToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ByIndexToolStripMenuItem.Click
+        Dim SearchString As String = InputBox("Attack index (hex):", "Search for Attack")
+        Dim Index As UShort
+        If SearchString = "" Then Exit Sub
+        If Not UShort.TryParse(SearchString, Globalization.NumberStyles.HexNumber, Nothing, Index) Then
+            MsgBox("""" & SearchString & """ is not a hex attack index.", , "Invalid Attack index") : Exit Sub
+        End If
+        SearchAttackIndex(Index)
+    End Sub
+
+    Private Sub SearchIndex_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SearchIndex.Click
+        SearchAttackIndex(AttackIndecies(AttackList.SelectedIndex))
+    End Sub
+
+    ''' <summary>
+    ''' Names the scenes whose attack ids (32 little-endian words at 2112) hold Index.
+    ''' </summary>
+    Private Sub SearchAttackIndex(ByVal Index As UShort)
+        Dim Scenes()() As Byte = UnpackedScenes()
+        Dim OutString As String = String.Join(", ", From S In Enumerable.Range(0, Scenes.Length) _
+                                                    Where Enumerable.Range(0, 32).Any(Function(K) BitConverter.ToUInt16(Scenes(S), 2112 + 2 * K) = Index))
+        If OutString = "" Then MsgBox("Attack index " & Lead0Hex(Index, 4) & " not found") : Exit Sub
+        MsgBox("Attack index " & Lead0Hex(Index, 4) & " found in the following scene(s):" & ControlChars.CrLf & ControlChars.CrLf & OutString)
+    End Sub
+
+    ''' <summary>
+    ''' Lists, in hex, the attack ids between the lowest and the highest that the scenes use (FFFF
+    ''' marks an empty slot, as in AttacksByIndexesToolStripMenuItem_Click) that no scene uses.
+    ''' </summary>
+    Private Sub UnusedIndex_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UnusedIndex.Click
+        Dim Used As New SortedSet(Of Integer)(From A In UnpackedScenes() From K In Enumerable.Range(0, 32) _
+                                              Let Id = CInt(BitConverter.ToUInt16(A, 2112 + 2 * K)) Where Id <> 65535 Select Id)
+        If Used.Count = 0 Then MsgBox("No attack indecies are used") : Exit Sub
+        Dim Unused As String = String.Join(", ", From Id In Enumerable.Range(Used.Min, Used.Max - Used.Min + 1) Where Not Used.Contains(Id) Select Lead0Hex(Id, 4))
+        If Unused = "" Then Unused = "None"
+        MsgBox("Unused attack indecies between " & Lead0Hex(Used.Min, 4) & " and " & Lead0Hex(Used.Max, 4) & ":" & ControlChars.CrLf & ControlChars.CrLf & Unused)
     End Sub
 
     Private Sub AttackStatusChance_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AttackStatusChance.TextChanged

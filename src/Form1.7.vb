@@ -59,13 +59,20 @@ Partial Public Class Form1
         Sfile.Title = "Dump Location {" & What & "}"
         Sfile.ShowDialog()
         If Sfile.FileName = "" Then Exit Sub
+        My.Computer.FileSystem.WriteAllText(Sfile.FileName, String.Concat(Lines(UnpackedScenes()).Select(Function(Line) Line & ControlChars.CrLf)), False)
+    End Sub
+
+    ''' <summary>
+    ''' Every loaded scene, unpacked with GUnZip, up to the first empty slot.
+    ''' </summary>
+    Private Function UnpackedScenes() As Byte()()
         Dim Scenes As New List(Of Byte())
         For currvalue As Short = 0 To 255
             If CompressedScenes(currvalue) Is Nothing Then Exit For
             Scenes.Add(GUnZip(CompressedScenes(currvalue)))
         Next
-        My.Computer.FileSystem.WriteAllText(Sfile.FileName, String.Concat(Lines(Scenes.ToArray()).Select(Function(Line) Line & ControlChars.CrLf)), False)
-    End Sub
+        Return Scenes.ToArray()
+    End Function
 
     ''' <summary>
     ''' Count little-endian words of A from Offset, as tab-separated Lead0Hex text.
