@@ -625,6 +625,59 @@ Partial Public Class Form1
         AttackList_SelectedIndexChanged(Nothing, Nothing)
         Changed.Checked = True
     End Sub
+    ''' <summary>
+    ''' Marks unsaved changes in the title, which Open tests and Create SCENE.BIN clears.
+    ''' </summary>
+    Private Sub Changed_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Changed.CheckedChanged
+        If Changed.Checked Then Text = "QuareLin (!)"
+    End Sub
+
+    ''' <summary>
+    ''' Writes the selected attack's record and name into every attack slot, in every scene, whose id
+    ''' is the same: the shown scene through Attack and SceneFile, the others through CompressedScenes.
+    ''' </summary>
+    Private Sub SyncAttacks_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SyncAttacks.Click
+        If AttackIndex.Text = "FFFF" Then
+            MsgBox("Assign this attack an index between 0100h - FFFFh.", , "Invalid Attack index") : Exit Sub
+        End If
+        Dim Count As Integer, Found As Boolean, Scene() As Byte, NameBytes(31) As Byte
+        AttackNameSync = AttackName.Text
+        AttackIndexSync = AttackIndecies(AttackList.SelectedIndex)
+        For i As Byte = 0 To 27
+            AttackSync(i) = Attack(i, AttackList.SelectedIndex)
+        Next
+        For i As Byte = 0 To 31
+            NameBytes(i) = If(i < AttackNameSync.Length, FF7CharacterSet(AttackNameSync.Chars(i)), 255)
+        Next
+        For Slot As Byte = 0 To 31
+            If AttackIndecies(Slot) = AttackIndexSync Then
+                For i As Byte = 0 To 27
+                    Attack(i, Slot) = AttackSync(i)
+                Next
+                NameBytes.CopyTo(SceneFile, 2176 + 32 * Slot)
+                AttackList.Items(Slot) = AttackNameSync
+                Count += 1
+            End If
+        Next
+        For SceneIndex As Short = 0 To 255
+            If CompressedScenes(SceneIndex) Is Nothing Then Exit For
+            If SceneIndex = SceneName.SelectedIndex Then Continue For
+            Scene = GUnZip(CompressedScenes(SceneIndex))
+            Found = False
+            For Slot As Byte = 0 To 31
+                If Scene(2112 + Slot * 2) + Scene(2113 + Slot * 2) * 256 = AttackIndexSync Then
+                    Array.Copy(AttackSync, 0, Scene, 1216 + 28 * Slot, 28)
+                    NameBytes.CopyTo(Scene, 2176 + 32 * Slot)
+                    Count += 1
+                    Found = True
+                End If
+            Next
+            If Found Then CompressedScenes(SceneIndex) = GZipData(Scene, 0)
+        Next
+        MsgBox(Count & " attack slot(s) with index " & Lead0Hex(AttackIndexSync, 4) & " updated.", , "Sync Attack")
+        Changed.Checked = True
+    End Sub
+
     Private Sub DeleteAttack_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ' An empty name makes the Enter handler fill all 32 name bytes with 255.
         AttackName.Text = ""

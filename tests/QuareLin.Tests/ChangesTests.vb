@@ -1,0 +1,52 @@
+Public Class ChangesTests
+    <Fact>
+    Public Sub AnEditMarksTheTitleUntilSavedAndOpenWarnsOfIt()
+        Run(Sub()
+                Dim Dir As String = Folder()
+                Dim Main = Program(Dir)
+                Assert.Equal("QuareLin", Main.Text)
+                Main.AttackList.SelectedIndex = 2
+                Raise(Main.AttackElemIce, "Click")
+                Assert.Equal("QuareLin (!)", Main.Text)
+                Answer("No")
+                Main.OpenSCENEBINToolStripMenuItem.PerformClick()
+                Assert.Equal("All changes will be lost. Continue?", Messages.Last())
+                Assert.Equal("QuareLin (!)", Main.Text)
+                Answer("No")
+                Main.CreateSCENEBINToolStripMenuItem.PerformClick()
+                Assert.Equal("QuareLin", Main.Text)
+                Assert.Equal(3, ReadScenes(Path.Combine(Dir, "SCENE.BIN"))(0)(1216 + 56 + 24))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SyncWritesTheAttackIntoEverySlotWithItsId()
+        Run(Sub()
+                Dim Dir As String = Folder()
+                Dim Main = Program(Dir)
+                Main.AttackList.SelectedIndex = 5
+                Answer("OK")
+                Main.SyncAttacks.PerformClick()
+                Assert.Equal("Assign this attack an index between 0100h - FFFFh.", Messages.Last())
+                Assert.False(Main.Changed.Checked)
+                Main.AttackList.SelectedIndex = 1
+                Enter(Main.AttackAttackPerc, "66")
+                Answer("OK")
+                Main.SyncAttacks.PerformClick()
+                Dim Holders = Enumerable.Range(0, 256).Where(Function(n) n Mod 7 <> 6 AndAlso n Mod 3 < 2).ToList()
+                Assert.Equal(Holders.Count & " attack slot(s) with index 0112 updated.", Messages.Last())
+                Assert.Equal("QuareLin (!)", Main.Text)
+                Answer("No")
+                Main.CreateSCENEBINToolStripMenuItem.PerformClick()
+                Dim Scenes = ReadScenes(Path.Combine(Dir, "SCENE.BIN"))
+                Dim Expected() As Byte = Scene(0).Skip(1216 + 28).Take(28).ToArray()
+                Expected(0) = 66
+                For Each n As Integer In Holders
+                    Dim Slot As Integer = 1 - n Mod 3
+                    Assert.Equal(Expected, Scenes(n).Skip(1216 + 28 * Slot).Take(28))
+                    Assert.Equal(Scene(0).Skip(2176 + 32).Take(32), Scenes(n).Skip(2176 + 32 * Slot).Take(32))
+                Next
+                Assert.Equal(Scene(2), Scenes(2))
+            End Sub)
+    End Sub
+End Class
