@@ -45,6 +45,24 @@ Partial Public Class Form2
             If SubTotal > 0 Then TotalScriptSize += ((32 + Math.Ceiling(SubTotal / 2) * 2))
         Next
     End Function
+    ''' <summary>
+    ''' Single pass: decodes the selected section from its first byte to its end with one stack,
+    ''' adding each instruction's line as it goes, since handlecode's jump case reads the text so far.
+    ''' </summary>
+    Private Sub AIDisassemble_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AIDisassemble.Click
+        CharacterAITranslated.Text = ""
+        If CharacterAINameList.SelectedIndex < 0 Or AISectionList.SelectedIndex < 0 Then Exit Sub
+        Dim Script() As Byte = Form1.CharacterAI(CharacterAINameList.SelectedIndex, AISectionList.SelectedIndex)
+        If Script Is Nothing Then Exit Sub
+        Dim AIStack As New System.Collections.Stack
+        Dim PC As UShort = 0
+        While PC < Script.Length
+            ' handlecode leaves PC on the instruction's last operand byte.
+            CharacterAITranslated.Text &= handlecode(Script, PC, AIStack)
+            PC += 1
+        End While
+    End Sub
+
     Private Sub MultiDisassemble_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MultiDisassemble.Click
         Dim ReturnData(EditCharAI.RowCount - 1) As String
         Dim OpcodeWithData(EditCharAI.RowCount - 1) As Short
