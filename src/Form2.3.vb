@@ -35,6 +35,9 @@ Partial Public Class Form2
         ' no selection. Setting the section index then raises that handler and fills the grids.
         CharacterAINameList.SelectedIndex = 0
         AISectionList.SelectedIndex = 0
+        ' Sizes the panes once the split container has laid out its panels, which under Mono it
+        ' has not yet done when the first Resize arrives.
+        Form2_Resize(Nothing, Nothing)
     End Sub
 
     Private Sub CharacterAINameList_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CharacterAINameList.KeyUp

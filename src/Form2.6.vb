@@ -58,16 +58,18 @@ Partial Public Class Form2
                             ' Pads the argument to the command's width, so "5" under 60 becomes
                             ' "05". Text that is not hex or does not fit that width makes Convert
                             ' throw.
+                            Dim Padded As String = Nothing
                             Select Case Convert.ToInt16(CStr(.Item(0, j).Value), 16)
                                 Case &H60
-                                    .Item(i, j).Value = Form1.Lead0Hex(Convert.ToByte(CStr(.Item(i, j).Value), 16), 2)
+                                    Padded = Form1.Lead0Hex(Convert.ToByte(CStr(.Item(i, j).Value), 16), 2)
                                 Case Is < &H20, &H61, &H72, &H71, &H70
-                                    .Item(i, j).Value = Form1.Lead0Hex(Convert.ToUInt16(CStr(.Item(i, j).Value), 16), 4)
+                                    Padded = Form1.Lead0Hex(Convert.ToUInt16(CStr(.Item(i, j).Value), 16), 4)
                                 Case &H62
-                                    .Item(i, j).Value = Form1.Lead0Hex(Convert.ToUInt32(CStr(.Item(i, j).Value), 16), 6)
-                                Case Else
-                                    .Item(1, j).Value = Nothing
+                                    Padded = Form1.Lead0Hex(Convert.ToUInt32(CStr(.Item(i, j).Value), 16), 6)
                             End Select
+                            ' Mono raises this event for an unchanged value too, so only a change is
+                            ' written back; otherwise each write would raise it again without end.
+                            If .Item(i, j).Value <> Padded Then .Item(i, j).Value = Padded
                         Else
                             Dim tempval As Byte = Convert.ToByte(CStr(.Item(0, j).Value), 16)
                             If (tempval And &HE0) = 0 Or tempval = &H61 Or tempval = &H70 Or tempval = &H71 Or tempval = &H72 Then 'no arguments  or convo script

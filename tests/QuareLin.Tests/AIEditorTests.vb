@@ -20,4 +20,19 @@ Public Class AIEditorTests
                 Assert.Equal("", Editor.CharacterAITranslated.Text)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub EditingAnArgumentRewritesTheScript()
+        Run(Sub()
+                Dim Main = Program(Folder())
+                Main.EditAI.PerformClick()
+                Dim Editor = MyProject.Forms.Form2
+                Editor.AISectionList.SelectedIndex = 1
+                Editor.EditCharAI.CurrentCell = Editor.EditCharAI(1, 0)
+                Editor.EditCharAI(1, 0).Value = "4"
+                Raise(Editor.EditCharAI, "CellEndEdit", New DataGridViewCellEventArgs(1, 0))
+                Assert.Equal("04", Editor.EditCharAI(1, 0).Value)
+                Assert.Equal(New Byte() {&H60, &H4, &H61, &H10, &H1, &H92, &H73}, Main.CharacterAI(0, 1))
+            End Sub)
+    End Sub
 End Class
