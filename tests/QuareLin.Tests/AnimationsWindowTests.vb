@@ -1,12 +1,6 @@
 Imports QuareLin.My
 
 Public Class AnimationsWindowTests
-    Private Shared Function Save(ByVal Main As Global.QuareLin.Form1, ByVal Dir As String) As List(Of Byte())
-        Answer("No")
-        Main.CreateSCENEBINToolStripMenuItem.PerformClick()
-        Return ReadScenes(Path.Combine(Dir, "SCENE.BIN"))
-    End Function
-
     <Fact>
     Public Sub OpensOnEachEnemyWithItsAttacksAnimationsAndCameras()
         Run(Sub()

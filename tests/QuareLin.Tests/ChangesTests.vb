@@ -12,10 +12,9 @@ Public Class ChangesTests
                 Main.OpenSCENEBINToolStripMenuItem.PerformClick()
                 Assert.Equal("All changes will be lost. Continue?", Messages.Last())
                 Assert.Equal("QuareLin (!)", Main.Text)
-                Answer("No")
-                Main.CreateSCENEBINToolStripMenuItem.PerformClick()
+                Dim Saved() As Byte = Save(Main, Dir)(0)
                 Assert.Equal("QuareLin", Main.Text)
-                Assert.Equal(3, ReadScenes(Path.Combine(Dir, "SCENE.BIN"))(0)(1216 + 56 + 24))
+                Assert.Equal(3, Saved(1216 + 56 + 24))
             End Sub)
     End Sub
 
@@ -36,9 +35,7 @@ Public Class ChangesTests
                 Dim Holders = Enumerable.Range(0, 256).Where(Function(n) n Mod 7 <> 6 AndAlso n Mod 3 < 2).ToList()
                 Assert.Equal(Holders.Count & " attack slot(s) with index 0112 updated.", Messages.Last())
                 Assert.Equal("QuareLin (!)", Main.Text)
-                Answer("No")
-                Main.CreateSCENEBINToolStripMenuItem.PerformClick()
-                Dim Scenes = ReadScenes(Path.Combine(Dir, "SCENE.BIN"))
+                Dim Scenes = Save(Main, Dir)
                 Dim Expected() As Byte = Scene(0).Skip(1216 + 28).Take(28).ToArray()
                 Expected(0) = 66
                 For Each n As Integer In Holders

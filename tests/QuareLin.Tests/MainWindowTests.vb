@@ -20,9 +20,7 @@ Public Class MainWindowTests
                 Main.SceneName.SelectedIndex = 1
                 Main.AttackList.SelectedIndex = 1
                 Enter(Main.AttackAttackPerc, "55")
-                Answer("No")
-                Main.CreateSCENEBINToolStripMenuItem.PerformClick()
-                Dim Scenes = ReadScenes(Path.Combine(Dir, "SCENE.BIN"))
+                Dim Scenes = Save(Main, Dir)
                 Assert.Equal(256, Scenes.Count)
                 Assert.Equal(55, Scenes(1)(1216 + 28))
                 Assert.Equal(Scene(2), Scenes(2))

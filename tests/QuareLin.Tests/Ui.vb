@@ -146,4 +146,13 @@ Public Module Start
         Main.Show()
         Return Main
     End Function
+
+    ''' <summary>
+    ''' File > Create SCENE.BIN, answering No to the KERNEL.BIN check, then the scenes written.
+    ''' </summary>
+    Public Function Save(ByVal Main As Global.QuareLin.Form1, ByVal Dir As String) As List(Of Byte())
+        Answer("No")
+        Main.CreateSCENEBINToolStripMenuItem.PerformClick()
+        Return ReadScenes(Path.Combine(Dir, "SCENE.BIN"))
+    End Function
 End Module
