@@ -342,7 +342,7 @@ Partial Public Class Form1
         If SCENELOC = "" Or SCENELOC Is Nothing Then
             LoadDir.InitialDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Square Soft, Inc.\Final Fantasy VII", "DataPath", Nothing)
         Else
-            LoadDir.InitialDirectory = SCENELOC.Substring(0, SCENELOC.LastIndexOf("\"))
+            LoadDir.InitialDirectory = System.IO.Path.GetDirectoryName(SCENELOC)
         End If
         If LoadDir.InitialDirectory IsNot Nothing Then LoadDir.InitialDirectory += "battle\"
         LoadDir.ShowDialog()

@@ -169,7 +169,7 @@ Partial Public Class Form1
             If newsceneloc = "" Or newsceneloc Is Nothing Then
                 Sfile.InitialDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Square Soft, Inc.\Final Fantasy VII", "DataPath", Nothing)
             Else
-                Sfile.InitialDirectory = newsceneloc.Substring(0, newsceneloc.LastIndexOf("\"))
+                Sfile.InitialDirectory = System.IO.Path.GetDirectoryName(newsceneloc)
             End If
             If Sfile.InitialDirectory Is Nothing Then Else Sfile.InitialDirectory += ("battle\")
             Sfile.ShowDialog()

@@ -46,4 +46,27 @@ Public Class ChangesTests
                 Assert.Equal(Scene(2), Scenes(2))
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub APatchAgainstAChosenBaseCarriesTheEditToAnotherCopy()
+        Run(Sub()
+                Dim Dir As String = Folder(), Patch As String = Path.Combine(Dir, "edit.PrC")
+                Dim Main = Program(Dir)
+                Main.SceneName.SelectedIndex = 1
+                Main.AttackList.SelectedIndex = 1
+                Enter(Main.AttackAttackPerc, "55")
+                Answer("No", "Open|" & Path.Combine(Folder(), "SCENE.BIN"), "Save|" & Patch)
+                Main.CreateChangesPatchToolStripMenuItem.PerformClick()
+                Assert.True(File.Exists(Patch))
+                Dim Fresh As String = Folder()
+                Answer("Yes", "Open|" & Path.Combine(Fresh, "SCENE.BIN"), "Open|" & Patch)
+                Main.OpenSCENEBINToolStripMenuItem.PerformClick()
+                Main.ApplyChangesPatchToolStripMenuItem.PerformClick()
+                Assert.DoesNotContain("UNEXPECTED", Messages)
+                Dim Scenes = Save(Main, Fresh)
+                Assert.Equal(55, Scenes(1)(1216 + 28))
+                Scenes(1)(1216 + 28) = Scene(1)(1216 + 28)
+                Assert.Equal(Enumerable.Range(0, 256).Select(Function(n) Scene(n)), Scenes)
+            End Sub)
+    End Sub
 End Class

@@ -13,6 +13,20 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub OpeningASecondFileListsItsScenes()
+        Run(Sub()
+                Dim Second As String = Folder()
+                File.WriteAllBytes(Path.Combine(Second, "SCENE.BIN"), Blocks(Enumerable.Range(1, 256).Select(Function(n) Pack(Scene(n Mod 256))).ToList()))
+                Dim Main = Program(Folder())
+                Answer("Open|" & Path.Combine(Second, "SCENE.BIN"))
+                Main.OpenSCENEBINToolStripMenuItem.PerformClick()
+                Assert.Equal("0:   {Hound} , {Guard Hound} , [NONE]", Main.SceneName.Items(0))
+                Assert.Equal("0112", Main.AttackIndex.Text)
+                Assert.Equal("QuareLin", Main.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SavingWritesAnEditedAttack()
         Run(Sub()
                 Dim Dir As String = Folder()
