@@ -350,6 +350,8 @@ Partial Public Class Form1
         ' Cancelling the dialog leaves the current file and its loaded data unchanged.
         If NewLoc = "" Or NewLoc Is Nothing Then Exit Sub
         SCENELOC = NewLoc
+        ' The edits given up above must not be written into the new file's scenes.
+        Changed.Checked = False
         Load_Attack()
         Load_Scene_Names()
         Text = "QuareLin"
