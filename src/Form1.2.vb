@@ -39,7 +39,7 @@ Partial Public Class Form1
         End With
     End Sub
 
-    Private Sub Dec_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles AttackEffectMod.Validating, AttackMPCost.Validating, AttackAttackPerc.Validating, AttackStrength.Validating
+    Private Sub Dec_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles AttackEffectMod.Validating, AttackMPCost.Validating, AttackAttackPerc.Validating, AttackStrength.Validating, AttackStatusChance.Validating
         With sender
             ' AccessibleDescription holds each box's maximum. Empty or too-large input is reset to
             ' that maximum rather than rejected, and non-numeric text evaluates to 0.

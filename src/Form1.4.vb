@@ -95,7 +95,12 @@ Partial Public Class Form1
         origsize = BitConverter.ToInt32(Temp4Bytes, 0)
         memstream.Position = 0
         ReDim Buffer(origsize - 1)
-        gzstream.Read(Buffer, 0, origsize)
+        ' Read may return fewer bytes than asked for, so it is called until the buffer is full.
+        Dim Got As Integer, Count As Integer = 1
+        While Got < origsize And Count > 0
+            Count = gzstream.Read(Buffer, Got, origsize - Got)
+            Got += Count
+        End While
         gzstream.Dispose() : memstream.Dispose()
         Return Buffer
     End Function
@@ -229,9 +234,13 @@ Partial Public Class Form1
             e.DrawBackground()
             e.DrawFocusRectangle()
         Else
-            e.Graphics.FillRectangle(New SolidBrush(ItemBackColor), e.Bounds)
+            Using Back As New SolidBrush(ItemBackColor)
+                e.Graphics.FillRectangle(Back, e.Bounds)
+            End Using
         End If
-        e.Graphics.DrawString(ItemText, e.Font, New SolidBrush(ItemForeColor), e.Bounds)
+        Using Fore As New SolidBrush(ItemForeColor)
+            e.Graphics.DrawString(ItemText, e.Font, Fore, e.Bounds)
+        End Using
     End Sub
     Private Sub List_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If e.KeyChar = Chr(Keys.Enter) Then
@@ -341,10 +350,10 @@ Partial Public Class Form1
         LoadDir.Filter = "SCENE.BIN|SCENE.BIN"
         If SCENELOC = "" Or SCENELOC Is Nothing Then
             LoadDir.InitialDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Square Soft, Inc.\Final Fantasy VII", "DataPath", Nothing)
+            If LoadDir.InitialDirectory IsNot Nothing Then LoadDir.InitialDirectory += "battle\"
         Else
             LoadDir.InitialDirectory = System.IO.Path.GetDirectoryName(SCENELOC)
         End If
-        If LoadDir.InitialDirectory IsNot Nothing Then LoadDir.InitialDirectory += "battle\"
         LoadDir.ShowDialog()
         NewLoc = LoadDir.FileName
         ' Cancelling the dialog leaves the current file and its loaded data unchanged.
@@ -373,7 +382,8 @@ Partial Public Class Form1
     Private Sub AttackList_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles AttackList.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Right Then
             'Select Item Mouse is over
-            AttackList.SelectedIndex = Floor(((e.Location.Y) / AttackList.Height) * 32)
+            If AttackList.IndexFromPoint(e.Location) < 0 Then Exit Sub
+            AttackList.SelectedIndex = AttackList.IndexFromPoint(e.Location)
             CopyAttackMenuStrip.Show(AttackList, e.Location)
         End If
     End Sub

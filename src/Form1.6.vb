@@ -393,9 +393,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub AttackStatusChance_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles AttackStatusChance.TextChanged
-        ' The displayed chance is the stored byte times 4; for example, 25 shows 100%. The text
-        ' must be a whole number from 0 to 255, or Convert.ToByte raises an exception.
-        Label22.Text = (Convert.ToByte(AttackStatusChance.Text) * 4).ToString & "%"
+        ' The displayed chance is the stored byte times 4; for example, 25 shows 100%. Empty or
+        ' non-numeric text shows 0%, as Val reads it.
+        Label22.Text = (Val(AttackStatusChance.Text) * 4).ToString & "%"
     End Sub
 
     ''' <summary>
@@ -584,11 +584,10 @@ Partial Public Class Form1
 
     Private Sub PasteAttack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PasteAttack.Click
         AttackName.Text = AttackNameCopy
-        ' The simulated Enter writes the name into SceneFile and the list. It runs before
-        ' AttackIndex.Text is changed, so the name cache entry updated is the one under the slot's
-        ' previous index.
-        AttackName_KeyPress(AttackName, New KeyPressEventArgs(Chr(Keys.Enter)))
         AttackIndex.Text = Lead0Hex(AttackIndexCopy, 4)
+        ' The simulated Enter writes the name into SceneFile and the list. It runs after
+        ' AttackIndex.Text is changed, so the name cache entry updated is the pasted index's.
+        AttackName_KeyPress(AttackName, New KeyPressEventArgs(Chr(Keys.Enter)))
         With AttackList
             AttackIndecies(.SelectedIndex) = AttackIndexCopy
             Attack(0, .SelectedIndex) = AttackCopy(0)

@@ -32,7 +32,7 @@ Partial Public Class Form1
                     Else
                         newentry = FF7Names(A, 2176 + 32 * i)
                         ' Each enemy name is listed once per attack index.
-                        If InStr(Grandattacknames(tvalue), newentry) < 1 Then
+                        If InStr(ControlChars.Tab & Grandattacknames(tvalue) & ControlChars.Tab, ControlChars.Tab & newentry & ControlChars.Tab) < 1 Then
                             Grandattacknames(tvalue) = Grandattacknames(tvalue) + ControlChars.Tab + newentry
                         End If
                     End If
@@ -168,10 +168,10 @@ Partial Public Class Form1
             Sfile.Title = "Open unmodified scene.bin"
             If newsceneloc = "" Or newsceneloc Is Nothing Then
                 Sfile.InitialDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Square Soft, Inc.\Final Fantasy VII", "DataPath", Nothing)
+                If Sfile.InitialDirectory Is Nothing Then Else Sfile.InitialDirectory += ("battle\")
             Else
                 Sfile.InitialDirectory = System.IO.Path.GetDirectoryName(newsceneloc)
             End If
-            If Sfile.InitialDirectory Is Nothing Then Else Sfile.InitialDirectory += ("battle\")
             Sfile.ShowDialog()
             newsceneloc = Sfile.FileName
         End If

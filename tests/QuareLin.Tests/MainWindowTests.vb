@@ -36,9 +36,13 @@ Public Class MainWindowTests
                 Main.SceneName.SelectedIndex = 1
                 Main.AttackList.SelectedIndex = 1
                 Enter(Main.AttackAttackPerc, "55")
+                Enter(Main.AttackStatusChance, "")
+                Enter(Main.AttackStatusChance, "99")
+                Assert.Equal("252%", Main.Label22.Text)
                 Dim Scenes = Save(Main, Dir)
                 Assert.Equal(256, Scenes.Count)
                 Assert.Equal(55, Scenes(1)(1216 + 28))
+                Assert.Equal(&H40 Or 63, Scenes(1)(1216 + 28 + 17))
                 Assert.Equal(Scene(2), Scenes(2))
                 Assert.Equal({"Check scene data in KERNEL.BIN?"}, Messages.Skip(1))
             End Sub)
