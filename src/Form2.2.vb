@@ -121,6 +121,7 @@ Partial Public Class Form2
                                 ' Unnamed variable codes are written as their decimal value.
                                 NameReturn &= NameArray(i)
                         End Select
+                        NameReturn &= "}"
                         i += 2
                 End Select
             End If

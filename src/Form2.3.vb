@@ -182,7 +182,7 @@ Partial Public Class Form2
                         DGV1.Cells(1).Value = Form1.Lead0Hex(Form1.CharacterAI(CharacterAINameList.SelectedIndex, AISectionList.SelectedIndex)(i + 1) + (256 * Form1.CharacterAI(CharacterAINameList.SelectedIndex, AISectionList.SelectedIndex)(i + 2)), 4)
                         i += 2
                     Case 115
-                        HexTranslate &= Form1.Lead0Hex(i, 4) & ":" & vbTab & "END"
+                        HexTranslate &= Form1.Lead0Hex(i, 4) & ":" & vbTab & "END" + vbCrLf
                         ' The END byte cannot be edited in the grid.
                         DGV1.Cells(0).ReadOnly = True
                     Case 116

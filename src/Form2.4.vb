@@ -88,9 +88,10 @@ Partial Public Class Form2
                     ScriptLine(2) = Convert.ToByte(EditCharAI(1, AITracker).Value.ToString.Substring(2, 2), 16)
                     ScriptLine(1) = Convert.ToByte(EditCharAI(1, AITracker).Value.ToString.Substring(4), 16)
                 Case 112, 113, 114
-                    ' The argument is read only when the previous row's recorded value is at most
-                    ' 12288. Otherwise the row stays a lone opcode byte and records no jump.
-                    If OpcodeWithData(AITracker - 1) <= 12288 Then
+                    ' The argument is read only on the first row or when the previous row's recorded
+                    ' value is at most 12288. Otherwise the row stays a lone opcode byte and records
+                    ' no jump.
+                    If AITracker = 0 OrElse OpcodeWithData(AITracker - 1) <= 12288 Then
                         ReDim Preserve ScriptLine(2)
                         ScriptLine(2) = Convert.ToByte(EditCharAI(1, AITracker).Value.ToString.Substring(0, 2), 16)
                         ScriptLine(1) = Convert.ToByte(EditCharAI(1, AITracker).Value.ToString.Substring(2), 16)
@@ -112,10 +113,12 @@ Partial Public Class Form2
                 Case 160 'MorphText
                     ReDim Preserve ScriptLine(EditCharAI(1, AITracker).Value.ToString.Length - 1)
                     ScriptLine(1) = Convert.ToByte(EditCharAI(1, AITracker).Value.ToString.Substring(0, 2), 16)
-                    For x As Short = 3 To EditCharAI(1, AITracker).ToString.Length - 1
-                        ScriptLine(x + 1) = FF7CharacterSet(EditCharAI(1, AITracker).Value.ToString.Substring(x + 3, 1))
+                    ' The cell holds the two count digits, a space, then the text, so the text's
+                    ' character x is byte x - 1 and the closing zero takes the last byte.
+                    For x As Short = 3 To EditCharAI(1, AITracker).Value.ToString.Length - 1
+                        ScriptLine(x - 1) = Asc(EditCharAI(1, AITracker).Value.ToString.Substring(x, 1))
                     Next
-                    ScriptLine(EditCharAI(1, AITracker).Value.ToString.Length + 1) = 0
+                    ScriptLine(EditCharAI(1, AITracker).Value.ToString.Length - 1) = 0
             End Select
             ' One stack is shared by all rows, so nesting carries from line to line.
             ReturnData(AITracker) = handlecode(ScriptLine, 0, NestedIfStack)

@@ -56,17 +56,24 @@ Partial Public Class Form2
                             'bad code! may not work properly with change of structure to include convo script
                             If .Item(0, j).Value Is Nothing Then .Item(1, j).Value = Nothing : Exit Sub
                             ' Pads the argument to the command's width, so "5" under 60 becomes
-                            ' "05". Text that is not hex or does not fit that width makes Convert
-                            ' throw.
+                            ' "05". Text that is not hex or does not fit that width is emptied, and
+                            ' the empty branch below then writes the command's zero argument.
                             Dim Padded As String = Nothing
-                            Select Case Convert.ToInt16(CStr(.Item(0, j).Value), 16)
-                                Case &H60
-                                    Padded = Form1.Lead0Hex(Convert.ToByte(CStr(.Item(i, j).Value), 16), 2)
-                                Case Is < &H20, &H61, &H72, &H71, &H70
-                                    Padded = Form1.Lead0Hex(Convert.ToUInt16(CStr(.Item(i, j).Value), 16), 4)
-                                Case &H62
-                                    Padded = Form1.Lead0Hex(Convert.ToUInt32(CStr(.Item(i, j).Value), 16), 6)
-                            End Select
+                            Try
+                                Select Case Convert.ToInt16(CStr(.Item(0, j).Value), 16)
+                                    Case &H60
+                                        Padded = Form1.Lead0Hex(Convert.ToByte(CStr(.Item(i, j).Value), 16), 2)
+                                    Case Is < &H20, &H61, &H72, &H71, &H70
+                                        Padded = Form1.Lead0Hex(Convert.ToUInt16(CStr(.Item(i, j).Value), 16), 4)
+                                    Case &H62
+                                        Padded = Form1.Lead0Hex(Convert.ToUInt32(CStr(.Item(i, j).Value), 16), 6)
+                                    Case &H93, &HA0
+                                        ' Text rows keep their text.
+                                        Padded = .Item(i, j).Value
+                                End Select
+                            Catch ex As Exception
+                                Padded = ""
+                            End Try
                             ' Mono raises this event for an unchanged value too, so only a change is
                             ' written back; otherwise each write would raise it again without end.
                             If .Item(i, j).Value <> Padded Then .Item(i, j).Value = Padded
@@ -152,7 +159,7 @@ Partial Public Class Form2
                         'below the last section terminating script command (0x73)
                         HeaderGrid.Rows.Insert(TempRow)
                         .Rows.Insert(TempRow)
-                        .Item(0, TempRow + 1).Selected = True
+                        .Item(0, TempRow).Selected = True
                     ElseIf TempRow = 0 Then
                         HeaderGrid.Rows.Insert(0)
                         .Rows.Insert(0)
@@ -234,7 +241,7 @@ Partial Public Class Form2
                     End If
                     ReNumber_HeaderGrid(gTempRow)
                 End If
-            ElseIf tempval <> &H0 Then
+            ElseIf tempval <> &H73 Then
                 'if not a script terminator
                 HeaderGrid.Rows.Insert(gTempRow + 1)
                 .Rows.Insert(gTempRow + 1, 1)

@@ -38,7 +38,7 @@ Partial Public Class Form2
                         Next
                     ElseIf .Rows(addr).Cells(0).Value = "93" Then
                         scripttowrite = .Rows(addr).Cells(1).Value.ToString
-                        If InStr(scripttowrite, "h}") = 0 Then
+                        If InStr(scripttowrite.ToUpper(), "H}") = 0 Then
                             For cnt = 0 To scripttowrite.Length - 1
                                 writehex += 1
                                 charaitoadd(writehex) = FF7CharacterSet(scripttowrite.Substring(cnt, 1))
@@ -226,17 +226,19 @@ beginning:
         getvalues = nospaces(getvalues)
         Dim fromaddr As Short = Convert.ToInt16(getvalues.Substring(2, 3), 16)
         Dim toaddr As Short = Convert.ToInt16(getvalues.Substring(getvalues.Length - 3), 16)
-        Dim scripttocopy(Math.Abs(fromaddr - toaddr)) As Byte
-        If scripttocopy.Length > Form1.CharacterAI(CharacterAINameList.SelectedIndex, AISectionList.SelectedIndex).Length Then
+        If Math.Max(fromaddr, toaddr) >= Form1.CharacterAI(CharacterAINameList.SelectedIndex, AISectionList.SelectedIndex).Length Then
             MsgBox("Length of script to copy is longer than script. Please shorten the length.", MsgBoxStyle.Critical, "Script length too long")
             Exit Sub
         End If
-        Array.Copy(Form1.CharacterAI(CharacterAINameList.SelectedIndex, AISectionList.SelectedIndex), Math.Min(fromaddr, toaddr), scripttocopy, 0, Math.Abs(fromaddr - toaddr) + 1)
+        ' The copy runs on to the script's end, so an instruction that the range ends inside is
+        ' read whole.
+        Dim scripttocopy(Form1.CharacterAI(CharacterAINameList.SelectedIndex, AISectionList.SelectedIndex).Length - 1 - Math.Min(fromaddr, toaddr)) As Byte
+        Array.Copy(Form1.CharacterAI(CharacterAINameList.SelectedIndex, AISectionList.SelectedIndex), Math.Min(fromaddr, toaddr), scripttocopy, 0, scripttocopy.Length)
         Dim scripttopaste As String = ""
         Dim scriptcommands As String = ""
         Dim scripttoencode As String = ""
         Dim ignorecount As Integer
-        For ignorecount = 0 To scripttocopy.Length - 1
+        For ignorecount = 0 To Math.Abs(fromaddr - toaddr)
             scriptcommands = Form1.Lead0Hex(scripttocopy(ignorecount), 2)
             Select Case Convert.ToByte(scriptcommands, 16)
                 Case &H60

@@ -186,7 +186,7 @@ Partial Public Class Form2
     Private Sub SearchUnused_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SearchUnused.Click
         ' Element 0 of both arrays is a sentinel 0 that stands for the script start, so a length
         ' of 1 means no 70/71/72 jumps were found.
-        Dim command(0) As Byte, offset(0) As UInt16, index As UInt16 = 1
+        Dim command(0) As UInt16, offset(0) As UInt16, index As UInt16 = 1
         Dim row, j As Integer
         Dim k As Integer
         command(0) = 0
@@ -200,7 +200,7 @@ Partial Public Class Form2
                         ReDim Preserve command(command.Length)
                         ' Records the row after each jump. Rows are scanned in order, so this list
                         ' is ascending.
-                        command(command.Length - 1) = CByte(row + 1) '+1 because row index/offset starts at 0.
+                        command(command.Length - 1) = CUShort(row + 1) '+1 because row index/offset starts at 0.
                         ReDim Preserve offset(offset.Length)
                         offset(offset.Length - 1) = Convert.ToUInt16(.Item(1, row).Value, 16)
                 End Select
@@ -215,6 +215,10 @@ Partial Public Class Form2
         ' ascending order.
         Array.Sort(offset)
         offset = removenonunique(offset)
+        ' Jumps that all go to the script start leave only the sentinel, with no target to convert.
+        If (offset.Length = 1) Then
+            Exit Sub
+        End If
         ' Replaces each jump target's byte offset with the row whose header ends in that offset.
         ' If a target matches no header, it and every later target stay unconverted.
         For row = 0 To EditCharAI.RowCount - 1
@@ -232,11 +236,14 @@ Partial Public Class Form2
         ' Merges the two ascending lists. A row that follows a jump but is not a target is shaded
         ' light grey up to the next post-jump row. A target passed without a match is shaded dark
         ' grey up to the next target.
+        ' Repeated targets were merged, so the targets can run out before the post-jump rows do. The
+        ' last post-jump row is shaded up to its target.
         For j = 0 To command.Length - 1
+            If index = offset.Length Then Exit For
             If (command(j) = offset(index)) Then
                 index += 1
             ElseIf CUInt(command(j)) < CUInt(offset(index)) Then
-                For k = command(j) To command(Math.Min(j + 1, command.Length - 1)) - 1
+                For k = command(j) To If(j + 1 < command.Length, command(j + 1), offset(index)) - 1
                     EditCharAI.Rows(k).DefaultCellStyle.BackColor = Color.LightGray
                 Next k
             Else

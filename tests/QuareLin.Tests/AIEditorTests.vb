@@ -33,6 +33,32 @@ Public Class AIEditorTests
                 Raise(Editor.EditCharAI, "CellEndEdit", New DataGridViewCellEventArgs(1, 0))
                 Assert.Equal("04", Editor.EditCharAI(1, 0).Value)
                 Assert.Equal(New Byte() {&H60, &H4, &H61, &H10, &H1, &H92, &H73}, Main.CharacterAI(0, 1))
+                Editor.EditCharAI(1, 0).Value = "zz"
+                Raise(Editor.EditCharAI, "CellEndEdit", New DataGridViewCellEventArgs(1, 0))
+                Assert.Equal(New Byte() {&H60, &H0, &H61, &H10, &H1, &H92, &H73}, Main.CharacterAI(0, 1))
+                Main.CharacterAI(0, 2) = New Byte() {&H93, 40, 73, 255, &H73}
+                Editor.AISectionList.SelectedIndex = 2
+                Editor.EditCharAI.CurrentCell = Editor.EditCharAI(1, 0)
+                Editor.EditCharAI(1, 0).Value = "Hey"
+                Raise(Editor.EditCharAI, "CellEndEdit", New DataGridViewCellEventArgs(1, 0))
+                Assert.Equal(New Byte() {&H93, 40, 69, 89, 255, &H73}, Main.CharacterAI(0, 2))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CopyAndPasteCarryAScriptToAnotherSection()
+        Run(Sub()
+                Dim Main = Program(Folder())
+                Main.EditAI.PerformClick()
+                Dim Editor = MyProject.Forms.Form2
+                Editor.AISectionList.SelectedIndex = 1
+                Answer("OK|0x005 - 0x009", "OK", "OK|0x000 - 0x003")
+                Editor.CopyScript.PerformClick()
+                Assert.Equal("Length of script to copy is longer than script. Please shorten the length.", Messages(2))
+                Editor.CopyScript.PerformClick()
+                Editor.AISectionList.SelectedIndex = 2
+                Editor.PasteScript.PerformClick()
+                Assert.Equal(New Byte() {&H60, &H20, &H61, &H10, &H1, &H73}, Main.CharacterAI(0, 2))
             End Sub)
     End Sub
 End Class
