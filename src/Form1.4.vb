@@ -382,8 +382,9 @@ Partial Public Class Form1
     Private Sub AttackList_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles AttackList.MouseUp
         If e.Button = Windows.Forms.MouseButtons.Right Then
             'Select Item Mouse is over
-            If AttackList.IndexFromPoint(e.Location) < 0 Then Exit Sub
-            AttackList.SelectedIndex = AttackList.IndexFromPoint(e.Location)
+            Dim Under As Integer = AttackList.IndexFromPoint(e.Location)
+            If Under < 0 Then Exit Sub
+            AttackList.SelectedIndex = Under
             CopyAttackMenuStrip.Show(AttackList, e.Location)
         End If
     End Sub

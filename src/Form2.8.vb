@@ -207,15 +207,12 @@ Partial Public Class Form2
             Next row
         End With
 
-        If (offset.Length = 1) Then
-            Exit Sub
-        End If
-
         ' Sorting is required because the next loop walks the rows once and converts offsets in
         ' ascending order.
         Array.Sort(offset)
         offset = removenonunique(offset)
-        ' Jumps that all go to the script start leave only the sentinel, with no target to convert.
+        ' Only the sentinel is left when there are no jumps, or when they all go to the script
+        ' start: no target to convert.
         If (offset.Length = 1) Then
             Exit Sub
         End If
