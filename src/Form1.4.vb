@@ -6,17 +6,17 @@ Partial Public Class Form1
 
     Private Function GZipData(ByRef source() As Byte, ByRef compressedsize As UInt32) As Byte()
         Dim sourceLen As UInt32 = source.Length
-        Dim zipbuffer() As Byte, destinationlen As UInt32, erp As Integer, Headr() As Byte, CRC As ULong
+        Dim zipbuffer() As Byte, destinationlen As UInt32, ZlibResult As Integer, Headr() As Byte, CRC As ULong
         ' The output buffer is sized as the source plus one percent plus 12 bytes. For a 7000-byte
         ' scene that is Ceiling(7070 + 12) = 7082 bytes.
         destinationlen = Ceiling(((source.Length * 1.01) + 12))
         ReDim zipbuffer(destinationlen - 1)
         Try
-            erp = GZip(zipbuffer, destinationlen, source, sourceLen, 9)
+            ZlibResult = GZip(zipbuffer, destinationlen, source, sourceLen, 9)
             ' GZip reports failure with any nonzero code. This function then returns Nothing, and
             ' the caller stores that in place of the scene.
-            If erp <> 0 Then
-                MsgBox("Gzip ( 9 ) did not work: " & erp & vbCrLf & "Destination: " & destinationlen & vbTab & "Source: " & sourceLen)
+            If ZlibResult <> 0 Then
+                MsgBox("Gzip ( 9 ) did not work: " & ZlibResult & vbCrLf & "Destination: " & destinationlen & vbTab & "Source: " & sourceLen)
                 Return Nothing
             End If
             ' The first two bytes and the last four bytes of the compressed output are dropped,
@@ -365,7 +365,7 @@ Partial Public Class Form1
         Load_Scene_Names()
         Text = "QuareLin"
     End Sub
-    Private Sub Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitHeidegger.Click, CloseToolStripMenuItem.Click
+    Private Sub Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitButton.Click, CloseToolStripMenuItem.Click
         If Changed.Checked = True Then
             Dim I, K As Byte
             For I = 0 To 31

@@ -5,15 +5,15 @@ Partial Public Class Form1
 
     Private Sub AttacksByIndexesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AttacksByIndexesToolStripMenuItem.Click
         Dim Sfile As New System.Windows.Forms.SaveFileDialog
-        Dim dumpy As String, Hvalue As UInt16, Lvalue As UInt16, tvalue As UInt16
+        Dim DumpFile As String, Hvalue As UInt16, Lvalue As UInt16, tvalue As UInt16
         Dim newentry As String, currvalue As Short
 
         Dim A() As Byte = New Byte(7807) {}
         Sfile.Title = "Dump Location {Enemy Names}"
         Sfile.ShowDialog()
         If Sfile.FileName = "" Then Exit Sub
-        dumpy = Sfile.FileName
-        If My.Computer.FileSystem.FileExists(dumpy) Then My.Computer.FileSystem.DeleteFile(dumpy)
+        DumpFile = Sfile.FileName
+        If My.Computer.FileSystem.FileExists(DumpFile) Then My.Computer.FileSystem.DeleteFile(DumpFile)
 
         ' Clears results of an earlier dump. Requires Grandattacknames to hold at least 65535
         ' entries.
@@ -45,7 +45,7 @@ Partial Public Class Form1
         For i As Short = Lvalue To Hvalue
             If Grandattacknames(i) IsNot Nothing Then
                 newentry = "[" & Lead0Hex(i, 4) & "]" & ControlChars.Tab & Grandattacknames(i) & ControlChars.CrLf
-                My.Computer.FileSystem.WriteAllText(dumpy, newentry, True)
+                My.Computer.FileSystem.WriteAllText(DumpFile, newentry, True)
             End If
         Next
     End Sub
@@ -139,9 +139,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub CreateChangesPatchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreateChangesPatchToolStripMenuItem.Click
-        Dim votes As MsgBoxResult
-        votes = MsgBox("Create patch based on changes from previously loaded scene.bin?", MsgBoxStyle.YesNoCancel)
-        If votes = MsgBoxResult.Cancel Then Exit Sub
+        Dim Answer As MsgBoxResult
+        Answer = MsgBox("Create patch based on changes from previously loaded scene.bin?", MsgBoxStyle.YesNoCancel)
+        If Answer = MsgBoxResult.Cancel Then Exit Sub
         ' Pending edits of the shown scene are written back and recompressed first, so the patch
         ' includes them.
         If Changed.Checked = True Then
@@ -163,7 +163,7 @@ Partial Public Class Form1
         newsceneloc = SCENELOC
         Dim Sfile As New System.Windows.Forms.OpenFileDialog
         ' Yes keeps SCENELOC as the unmodified base, and No asks for one.
-        If votes = MsgBoxResult.No Then
+        If Answer = MsgBoxResult.No Then
             Sfile.Filter = "SCENE.BIN|SCENE.BIN"
             Sfile.Title = "Open unmodified scene.bin"
             If newsceneloc = "" Or newsceneloc Is Nothing Then
@@ -234,13 +234,13 @@ Partial Public Class Form1
             numsceneorg += 1
 
         End While
-        Dim diffly As Boolean
-        diffly = False
+        Dim SceneDiffers As Boolean
+        SceneDiffers = False
         ProgressBar1.Maximum = 255
         ProgressBar1.Value = 0
-        Dim anunzip() As Byte
+        Dim OriginalScene() As Byte
         For indexer = 0 To 255
-            anunzip = GUnZip(currscenes(indexer))
+            OriginalScene = GUnZip(currscenes(indexer))
             completescenearr = GUnZip(CompressedScenes(indexer))
             acounter = 0
             ' The high bit marks a changed run, so this starts at 32768 and each differing byte
@@ -248,18 +248,18 @@ Partial Public Class Form1
             currscenelen = 32768
             ' Only the first 7808 bytes of a decompressed scene are compared and patched.
             For currposer = 0 To 7807
-                If anunzip(currposer) <> completescenearr(currposer) Then
+                If OriginalScene(currposer) <> completescenearr(currposer) Then
                     ReDim Preserve temparray(temparray.Length)
                     temparray(temparray.Length - 1) = indexer
-                    diffly = True
+                    SceneDiffers = True
                     Exit For
                 End If
             Next
 
-            If diffly Then
+            If SceneDiffers Then
                 'Array not the same as unmodified scene.bin
                 For currposer = 0 To 7807
-                    If anunzip(currposer) = completescenearr(currposer) Then
+                    If OriginalScene(currposer) = completescenearr(currposer) Then
                         'Bytes are the same
                         If currscenelen > 32768 Then
                             'End of change sequence, write last position
@@ -306,7 +306,7 @@ Partial Public Class Form1
                 End If
 
             End If
-            diffly = False
+            SceneDiffers = False
             ProgressBar1.Value = indexer
         Next
         ProgressBar1.Value = 0
@@ -421,18 +421,18 @@ Partial Public Class Form1
     End Sub
 
     Private Sub DeleteSceneToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteSceneToolStripMenuItem.Click
-        Dim numbah As Short, j As Byte
+        Dim ByteIndex As Short, j As Byte
         If MsgBox("WARNING: This action cannot be undone. Continue?", MsgBoxStyle.YesNo, "Delete Scene contents") = MsgBoxResult.Yes Then
             ' 7808 scene bytes plus 32 times 28 attack bytes gives 8704 steps.
             ProgressBar1.Maximum = 8704
             ProgressBar1.Value = 0
-            For numbah = 0 To SceneFile.Length - 1
-                SceneFile(numbah) = &HFF
-                ProgressBar1.Value = numbah + 1
+            For ByteIndex = 0 To SceneFile.Length - 1
+                SceneFile(ByteIndex) = &HFF
+                ProgressBar1.Value = ByteIndex + 1
             Next
             For j = 0 To 31
-                For numbah = 0 To 27
-                    Attack(numbah, j) = &HFF
+                For ByteIndex = 0 To 27
+                    Attack(ByteIndex, j) = &HFF
                     ProgressBar1.Value += 1
                 Next
                 ' 65535 is the empty-slot value that the dump skips.

@@ -7,7 +7,7 @@ Partial Class Form1
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Me.ExitHeidegger = New System.Windows.Forms.Button()
+        Me.ExitButton = New System.Windows.Forms.Button()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OpenSCENEBINToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -180,14 +180,14 @@ Partial Class Form1
         DeleteAttack.Text = "Delete Attack"
         AddHandler DeleteAttack.Click, AddressOf Me.DeleteAttack_Click
         '
-        'ExitHeidegger
+        'ExitButton
         '
-        Me.ExitHeidegger.Location = New System.Drawing.Point(623, 522)
-        Me.ExitHeidegger.Name = "ExitHeidegger"
-        Me.ExitHeidegger.Size = New System.Drawing.Size(73, 25)
-        Me.ExitHeidegger.TabIndex = 1
-        Me.ExitHeidegger.Text = "Close"
-        Me.ExitHeidegger.UseVisualStyleBackColor = True
+        Me.ExitButton.Location = New System.Drawing.Point(623, 522)
+        Me.ExitButton.Name = "ExitButton"
+        Me.ExitButton.Size = New System.Drawing.Size(73, 25)
+        Me.ExitButton.TabIndex = 1
+        Me.ExitButton.Text = "Close"
+        Me.ExitButton.UseVisualStyleBackColor = True
         '
         'MenuStrip1
         '
@@ -1796,7 +1796,7 @@ Partial Class Form1
         Me.Controls.Add(Me.ProgressBar1)
         Me.Controls.Add(Me.FormLoaded)
         Me.Controls.Add(Me.MenuStrip1)
-        Me.Controls.Add(Me.ExitHeidegger)
+        Me.Controls.Add(Me.ExitButton)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
         Me.Name = "Form1"

@@ -298,78 +298,78 @@ Partial Public Class Form2
         Index += 1
         'one problem with this code is that it could have the potential to replace these arguments
         'with incorrect text if a line before the command is deleted, but it's very unlikely this will ever happen
-        Dim Foo As Int16, Foo2 As Int16, Foo3 As Int16, Foo4 As Int16
+        Dim JumpRow As Int16, TargetRow As Int16, LabelRow As Int16, PairIndex As Int16
         With EditCharAI
             ' Detached while cells are rewritten so these writes do not re-enter the validation.
             ' It is reattached at the end.
             RemoveHandler .CellValueChanged, AddressOf EditCharAI_CellValueChanged
             .SuspendLayout()
             .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
-            For Foo = 0 To .RowCount - 1
-                If .Item(0, Foo).Value = "70" Or .Item(0, Foo).Value = "71" Or .Item(0, Foo).Value = "72" Then
+            For JumpRow = 0 To .RowCount - 1
+                If .Item(0, JumpRow).Value = "70" Or .Item(0, JumpRow).Value = "71" Or .Item(0, JumpRow).Value = "72" Then
                     ' Assumes HeaderGrid has the same rows as EditCharAI. Every insert and remove
                     ' in this form is done on both grids to keep them paired.
-                    For Foo2 = 0 To .RowCount - 1
-                        If HeaderGrid.Rows(Foo2).HeaderCell.Value IsNot Nothing _
-                        AndAlso Convert.ToUInt16(CStr(.Item(1, Foo).Value), 16) = Convert.ToUInt16(HeaderGrid.Rows(Foo2).HeaderCell.Value.ToString.Substring(2), 16) Then
+                    For TargetRow = 0 To .RowCount - 1
+                        If HeaderGrid.Rows(TargetRow).HeaderCell.Value IsNot Nothing _
+                        AndAlso Convert.ToUInt16(CStr(.Item(1, JumpRow).Value), 16) = Convert.ToUInt16(HeaderGrid.Rows(TargetRow).HeaderCell.Value.ToString.Substring(2), 16) Then
                             ' Records the pair (row of the 70/71/72 command, row whose offset
                             ' label equals its argument) before the labels are recomputed, so the
                             ' argument can later follow that same row to its new offset.
                             ReDim Replace(Replace.Length - 1)(1)
-                            Replace(Replace.Length - 1)(0) = Foo
-                            Replace(Replace.Length - 1)(1) = Foo2
+                            Replace(Replace.Length - 1)(0) = JumpRow
+                            Replace(Replace.Length - 1)(1) = TargetRow
                             'if there a more than one conversation or dialogue script with the same ID
                             'then this code only replaces the time with the name of the
                             'first one
                             ReDim Preserve Replace(Replace.Length)
                             Exit For
                         End If
-                    Next Foo2
+                    Next TargetRow
                 End If
-            Next Foo
+            Next JumpRow
             ' Each match filled the last slot and then added an empty one, so this drops the
             ' trailing empty slot. With no matches the array goes from one slot to none; two
             ' matches leave three slots here, trimmed to two.
             ReDim Preserve Replace(Replace.Length - 2)
-            For Foo3 = Index To .RowCount - 1
-                If .Item(0, Foo3 - 1).Value IsNot Nothing Then
+            For LabelRow = Index To .RowCount - 1
+                If .Item(0, LabelRow - 1).Value IsNot Nothing Then
                     Start += 1
-                    If .Item(0, Foo3 - 1).Value = "93" Then
-                        If .Item(1, Foo3 - 1).Value IsNot Nothing Then
-                            Start += CreateRawHexString(.Item(1, Foo3 - 1).Value.ToString).Length
+                    If .Item(0, LabelRow - 1).Value = "93" Then
+                        If .Item(1, LabelRow - 1).Value IsNot Nothing Then
+                            Start += CreateRawHexString(.Item(1, LabelRow - 1).Value.ToString).Length
                         Else
                             Start += 1
                         End If
-                    ElseIf .Item(0, Foo3 - 1).Value = "A0" Then
-                        If .Item(1, Foo3 - 1).Value IsNot Nothing Then
+                    ElseIf .Item(0, LabelRow - 1).Value = "A0" Then
+                        If .Item(1, LabelRow - 1).Value IsNot Nothing Then
                             ' An A0 argument counts the trimmed text after its first space plus
                             ' one, then one more byte on top.
-                            Start += (.Item(1, Foo3 - 1).Value.ToString.Substring(InStr(.Item(1, Foo3 - 1).Value.ToString, " ")).Trim.Length + 1) + 1
+                            Start += (.Item(1, LabelRow - 1).Value.ToString.Substring(InStr(.Item(1, LabelRow - 1).Value.ToString, " ")).Trim.Length + 1) + 1
                         Else
-                            .Item(1, Foo3 - 1).Value = "00"
+                            .Item(1, LabelRow - 1).Value = "00"
                             Start += 2
                         End If
                     Else
                         ' Other arguments count two hex digits per byte, so "0000" adds 2.
-                        If .Item(1, Foo3 - 1).Value IsNot Nothing Then Start += .Item(1, Foo3 - 1).Value.ToString.Length / 2
+                        If .Item(1, LabelRow - 1).Value IsNot Nothing Then Start += .Item(1, LabelRow - 1).Value.ToString.Length / 2
                     End If
                 End If
-                ' The label on row Foo3 is the byte offset just after row Foo3-1: one byte per
+                ' The label on row LabelRow is the byte offset just after row LabelRow-1: one byte per
                 ' command plus its argument. For example, 60 "05" then 62 "000000" starting at
                 ' 0x000 gives 0x002 and then 0x006.
-                HeaderGrid.Rows(Foo3).HeaderCell.Value = "0x" & Form1.Lead0Hex(Start, 3)
+                HeaderGrid.Rows(LabelRow).HeaderCell.Value = "0x" & Form1.Lead0Hex(Start, 3)
                 ' A row with both cells empty loses its label. Delete relies on that to remove
                 ' such a row without renumbering.
-                If .Item(0, Foo3 - 1).Value Is Nothing And .Item(1, Foo3 - 1).Value Is Nothing Then HeaderGrid.Rows(Foo3 - 1).HeaderCell.Value = Nothing
-            Next Foo3
+                If .Item(0, LabelRow - 1).Value Is Nothing And .Item(1, LabelRow - 1).Value Is Nothing Then HeaderGrid.Rows(LabelRow - 1).HeaderCell.Value = Nothing
+            Next LabelRow
             If Replace.Length > 0 Then
-                For Foo4 = 0 To Replace.Length - 1
+                For PairIndex = 0 To Replace.Length - 1
                     ' The argument is "0" plus the three-digit offset, so a target relabelled from
                     ' 0x01A to 0x01C turns "001A" into "001C". It is written only when it differs.
-                    If .Item(1, Replace(Foo4)(0)).Value <> "0" & HeaderGrid.Rows(Replace(Foo4)(1)).HeaderCell.Value.ToString.Substring(2) Then
-                        .Item(1, Replace(Foo4)(0)).Value = "0" & HeaderGrid.Rows(Replace(Foo4)(1)).HeaderCell.Value.ToString.Substring(2)
+                    If .Item(1, Replace(PairIndex)(0)).Value <> "0" & HeaderGrid.Rows(Replace(PairIndex)(1)).HeaderCell.Value.ToString.Substring(2) Then
+                        .Item(1, Replace(PairIndex)(0)).Value = "0" & HeaderGrid.Rows(Replace(PairIndex)(1)).HeaderCell.Value.ToString.Substring(2)
                     End If
-                Next Foo4
+                Next PairIndex
             End If
             .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
             .ResumeLayout()
