@@ -66,7 +66,7 @@ Partial Public Class Form1
     Private Function FF7Names(ByVal NameArray() As Byte, ByVal NameIndex As Short) As String
         Dim CharacterHolder As String, EditorCount As UShort, Counter2 As Byte, MaxLoops As Byte
         CharacterHolder = ""
-        EditorCount = CType(NameIndex, UShort)
+        EditorCount = NameIndex
         ' NameArray must hold a 255 terminator at or after NameIndex, or indexing runs past the
         ' end of the array.
         Do Until NameArray(EditorCount) = 255

@@ -10,7 +10,7 @@ Partial Public Class Form1
         ' Codes 0 to 95 map straight onto printable ASCII with an offset of 32. For example, code
         ' 33 gives Chr(65), "A".
         If CharacterCode < 96 Then
-            FF7CharacterReplace = Chr(CInt(CharacterCode) + 32)
+            FF7CharacterReplace = Chr(CharacterCode + 32)
         Else
             ' Hex gives upper-case digits without a leading zero, and every code here is 96 or
             ' more, so the two-digit strings below always match the same way.
@@ -480,11 +480,11 @@ Partial Public Class Form1
             If CharacterNames(I, 0) = "" Then CharacterNames(I, 0) = " "
             If CharacterNames(I, 1) = "" Then CharacterNames(I, 1) = " "
             If CharacterNames(I, 2) = "" Then CharacterNames(I, 2) = " "
-            FString = CStr(CStr(I) & ":   " & IIf(CharacterNames(I, 0) <> " ", "{" & CharacterNames(I, 0) & "}", "[NONE]") & " , " & IIf(CharacterNames(I, 1) <> " ", "{" & CharacterNames(I, 1) & "}", "[NONE]") & " , " & IIf(CharacterNames(I, 2) <> " ", "{" & CharacterNames(I, 2) & "}", "[NONE]"))
+            FString = I & ":   " & IIf(CharacterNames(I, 0) <> " ", "{" & CharacterNames(I, 0) & "}", "[NONE]") & " , " & IIf(CharacterNames(I, 1) <> " ", "{" & CharacterNames(I, 1) & "}", "[NONE]") & " , " & IIf(CharacterNames(I, 2) <> " ", "{" & CharacterNames(I, 2) & "}", "[NONE]")
             ' A scene with no names in any of the three slots is listed as "[EMPTY]", keeping its
             ' number.
-            If FString = CStr(I & ":   [NONE] , [NONE] , [NONE]") Then
-                FString = CStr(I & ":   [EMPTY]")
+            If FString = I & ":   [NONE] , [NONE] , [NONE]" Then
+                FString = I & ":   [EMPTY]"
             End If
             SceneName.Items.Add(FString)
             I = CShort(I + 1)

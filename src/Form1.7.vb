@@ -377,7 +377,7 @@ Partial Public Class Form1
         ProgressBar1.Value = 0
         ' Only the clone is changed until the end, so any rejected patch leaves CompressedScenes
         ' as loaded.
-        Dim patchedScenes()() As Byte = CType(CompressedScenes.Clone(), Byte()())
+        Dim patchedScenes()() As Byte = CompressedScenes.Clone()
         Dim scenedata() As Byte = SceneFile
         Dim runlength As Integer
         ' Scene indices in the patch are sparse. Setting currindex to the next index minus one

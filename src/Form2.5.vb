@@ -16,14 +16,12 @@ Partial Public Class Form2
             ' tag. Bytes 02 34 12 push 0x1234 with type 2, shown as LocalVar because it is below
             ' 0x2000.
             Case &H0 To &HF
-                Dim tempus As Object = AIScript(PC + 1) + AIScript(PC + 2) * &H100
-                AIStack.Push(tempus)
+                AIStack.Push(AIScript(PC + 1) + AIScript(PC + 2) * &H100)
                 AIStack.Push(AIScript(PC))
                 PC += 2
                 Return temp
             Case &H10 To &H1F
-                Dim tempus As Object = AIScript(PC + 1) + AIScript(PC + 2) * &H100
-                AIStack.Push(tempus)
+                AIStack.Push(AIScript(PC + 1) + AIScript(PC + 2) * &H100)
                 AIStack.Push(AIScript(PC))
                 PC += 2
                 Return temp
