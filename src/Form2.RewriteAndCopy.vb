@@ -321,12 +321,12 @@ beginning:
             Array.Copy(injectscript, 0, newscript, intinjectpoint, injectscript.Length)
             Array.Copy(Form1.CharacterAI(CharacterAINameList.SelectedIndex, AISectionList.SelectedIndex), intinjectpoint, newscript, intinjectpoint + injectscript.Length, Form1.CharacterAI(CharacterAINameList.SelectedIndex, AISectionList.SelectedIndex).Length - intinjectpoint)
             Form1.CharacterAI(CharacterAINameList.SelectedIndex, AISectionList.SelectedIndex) = newscript
-            Dim cntr As Integer = EditCharAI.FirstDisplayedCell.RowIndex
+            Dim cntr As Integer = EditCharAI.FirstDisplayedScrollingRowIndex
             AISectionList_SelectedIndexChanged(Nothing, Nothing)
             Dim totalsize As Short = TotalScriptSize()
             ScriptSize.ForeColor = IIf(totalsize > 4095, Color.Red, Color.Black)
             ScriptSize.Text = "Total Script Size: " & totalsize
-            EditCharAI.FirstDisplayedCell = EditCharAI.Rows(cntr).Cells(0)
+            EditCharAI.FirstDisplayedScrollingRowIndex = cntr
         End If
     End Sub
 End Class

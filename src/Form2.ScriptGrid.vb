@@ -39,6 +39,8 @@ Partial Public Class Form2
                             End If
                             Exit Sub
                         End If
+                        ' An unchanged command keeps its argument.
+                        If .Item(0, j).Value = EditStartValue Then Exit Sub
                         Dim tempval As Byte = Convert.ToByte(CStr(.Item(0, j).Value), 16)
                         ' Commands 0x00-0x1F and 61, 70, 71 and 72 take a two-byte argument, 60
                         ' takes one byte and 62 takes three bytes. Other commands keep their
@@ -135,6 +137,7 @@ Partial Public Class Form2
         Dim TempRow As Int16
         With EditCharAI
             If e.KeyChar = Chr(Keys.Enter) Then 'insert function in line above (enter key)
+                If EnterCell IsNot Nothing Then .CurrentCell = EnterCell : EnterCell = Nothing
                 If CharacterAINameList.SelectedIndex < 0 And AISectionList.SelectedIndex < 0 Then Exit Sub
                 ' An empty grid gets two rows: a blank row and the row that becomes the 73
                 ' terminator, labelled 0x000.
@@ -174,6 +177,10 @@ Partial Public Class Form2
                 HeaderGrid.Refresh()
             End If
         End With
+    End Sub
+
+    Private Sub EditCharAI_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles EditCharAI.CellBeginEdit
+        EditStartValue = EditCharAI(e.ColumnIndex, e.RowIndex).Value
     End Sub
 
     Private Sub EditCharAI_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles EditCharAI.CellEndEdit
@@ -271,7 +278,7 @@ Partial Public Class Form2
 
     Private Sub EditCharAI_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles EditCharAI.KeyDown
         'prevent enter key from editing cell
-        If e.KeyCode = Keys.Enter Then e.Handled = True
+        If e.KeyCode = Keys.Enter Then e.Handled = True : EnterCell = EditCharAI.CurrentCell
     End Sub
 
     Private Sub RemoveScript_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveScript.Click

@@ -12,6 +12,14 @@ Partial Public Class Form2
     Dim BattleAddrs()() As String
 
     Dim EnterEdit As Boolean
+    ''' <summary>
+    ''' The cell Enter was pressed on; Mono moves the current cell down after KeyDown, before KeyPress.
+    ''' </summary>
+    Dim EnterCell As DataGridViewCell
+    ''' <summary>
+    ''' A cell's value when its edit began; Mono raises CellValueChanged for an unchanged value too.
+    ''' </summary>
+    Dim EditStartValue As Object
     Dim madechange As Boolean = False
     ''' <summary>
     ''' As a Short, this holds values only up to 32767.

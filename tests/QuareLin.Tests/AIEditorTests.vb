@@ -42,6 +42,25 @@ Public Class AIEditorTests
                 Editor.EditCharAI(1, 0).Value = "Hey"
                 Raise(Editor.EditCharAI, "CellEndEdit", New DataGridViewCellEventArgs(1, 0))
                 Assert.Equal(New Byte() {&H93, 40, 69, 89, 255, &H73}, Main.CharacterAI(0, 2))
+                Editor.AISectionList.SelectedIndex = 1
+                Editor.EditCharAI.CurrentCell = Editor.EditCharAI(0, 1)
+                Editor.EditCharAI.BeginEdit(True)
+                Editor.EditCharAI.EndEdit()
+                Assert.Equal(New Byte() {&H60, &H0, &H61, &H10, &H1, &H92, &H73}, Main.CharacterAI(0, 1))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EnterAddsABlankRowBelowAMiddleRow()
+        Run(Sub()
+                Dim Main = Program(Folder())
+                Main.EditAI.PerformClick()
+                Dim Editor = MyProject.Forms.Form2
+                Editor.AISectionList.SelectedIndex = 1
+                Editor.EditCharAI.CurrentCell = Editor.EditCharAI(0, 1)
+                Raise(Editor.EditCharAI, "KeyDown", New KeyEventArgs(Keys.Enter))
+                Raise(Editor.EditCharAI, "KeyPress", New KeyPressEventArgs(ChrW(13)))
+                Assert.Equal({"60", "61", Nothing, "92", "73"}, Enumerable.Range(0, 5).Select(Function(r) Editor.EditCharAI(0, r).Value))
             End Sub)
     End Sub
 
@@ -59,6 +78,9 @@ Public Class AIEditorTests
                 Editor.AISectionList.SelectedIndex = 2
                 Editor.PasteScript.PerformClick()
                 Assert.Equal(New Byte() {&H60, &H20, &H61, &H10, &H1, &H73}, Main.CharacterAI(0, 2))
+                Answer("OK")
+                Editor.PasteScript.PerformClick()
+                Assert.Equal(New Byte() {&H60, &H20, &H61, &H10, &H1, &H60, &H20, &H61, &H10, &H1, &H73}, Main.CharacterAI(0, 2))
             End Sub)
     End Sub
 End Class
