@@ -438,6 +438,8 @@ Partial Public Class Form1
                 ' 65535 is the empty-slot value that the dump skips.
                 AttackIndecies(j) = 65535
             Next
+            ' The enemy ids are written back over bytes 0-5 when another scene is chosen.
+            enemyindex = New UShort() {65535, 65535, 65535}
             ProgressBar1.Value = 0
             ' Marks the scene as edited so the cleared data is written back before the next patch.
             Changed.Checked = True

@@ -106,6 +106,8 @@ Partial Public Class Form3
     Private Sub BackGround_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles BackGround.ValueChanged
         Dim M, L As Byte
         Dim x As String
+        ' Under Mono the arrows do not focus the box, so Leave would not store their value.
+        If BackGround.Value <> Form1.setup1data(Convert.ToByte(TabControl1.TabPages(3).Tag), 0) Then BackGround_Leave(sender, e)
         ' The limit is 306 because 305 gives "ZZDA". Any higher value would push the first letter
         ' past Z. For example, 0 gives "OGDA".
         If BackGround.Value < 306 Then

@@ -75,6 +75,7 @@ Public Class AnimationsWindowTests
                 Window.FormationData(6, 0).Value = "CAFEBABE"
                 Raise(Window.FormationData, "CellEndEdit", New DataGridViewCellEventArgs(6, 0))
                 Enter(Window.Escape, "42")
+                Window.BackGround.UpButton()
                 Window.Button2.PerformClick()
                 Assert.True(MyProject.Forms.Form4.Visible)
                 Assert.Equal(Window.BattleType.SelectedIndex, MyProject.Forms.Form4.battletype)
@@ -82,6 +83,7 @@ Public Class AnimationsWindowTests
                 Assert.Equal(&HB00, BitConverter.ToUInt16(Saved, 280 + 96 + 2))
                 Assert.Equal(New Byte() {&HFE, &HCA, &HBE, &HBA}, Saved.Skip(280 + 96 + 12).Take(4))
                 Assert.Equal(&H42, BitConverter.ToUInt16(Saved, 8 + 20 + 4))
+                Assert.Equal(&H11, BitConverter.ToUInt16(Saved, 8 + 20))
             End Sub)
     End Sub
 End Class

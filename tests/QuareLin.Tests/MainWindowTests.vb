@@ -49,6 +49,20 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ADeletedSceneIsSavedEmpty()
+        Run(Sub()
+                Dim Dir As String = Folder()
+                Dim Main = Program(Dir)
+                Main.SceneName.SelectedIndex = 2
+                Answer("Yes")
+                Main.DeleteSceneToolStripMenuItem.PerformClick()
+                Assert.Equal("2:   [EMPTY]", Main.SceneName.Items(2))
+                Main.SceneName.SelectedIndex = 3
+                Assert.Equal(Scene(6), Save(Main, Dir)(2))
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SavingCorrectsTheSceneLookupInKernel()
         Run(Sub()
                 Dim Dir As String = Folder()
